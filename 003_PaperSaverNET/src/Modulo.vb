@@ -75,6 +75,12 @@ Module Generale
         Const PRINTERS_INSTALLED_KEY As String = "Software\VB and VBA Program Settings\PaperSaver.NET MP\Printers"
         Dim regKey As Microsoft.Win32.RegistryKey
         Dim regPrinters As Microsoft.Win32.RegistryKey
+        ' The pollers of the entries being replaced stop, or they would keep holding jobs.
+        If Not arrStampanti Is Nothing Then
+            For Each s As sStampanti In arrStampanti
+                If Not s Is Nothing Then s.Dispose()
+            Next
+        End If
         ReDim arrStampanti(0)
         regKey = Microsoft.Win32.Registry.CurrentUser
         ' Opened writable because subkeys of printers that are no longer installed are deleted
@@ -338,6 +344,7 @@ Module Generale
         End Class
 
         Overloads Sub Dispose() Implements IDisposable.Dispose
+            myTHClass.Dispose()
             Me.Finalize()
         End Sub
     End Class

@@ -1,7 +1,6 @@
 Imports System.Threading
 Imports System.Management
 Imports Microsoft.Win32.RegistryKey
-Imports PrnCommand = PrnCommand
 Imports Microsoft.Win32
 Imports PaperSaver.NET.Generale
 

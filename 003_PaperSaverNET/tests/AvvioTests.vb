@@ -1,0 +1,80 @@
+Public Class AvvioTests
+    Inherits Prova
+
+    <Fact> Public Sub TradTraduceNeiDueSensiELasciaIlTestoSconosciuto()
+        Assert.Equal("Documento", Traduci.Trad("Document", "ITA"))
+        Assert.Equal("Document", Traduci.Trad("Documento", "ENG"))
+        Assert.Equal("In pausa", Traduci.Trad("Paused", "ITA"))
+        Assert.Equal("Paused", Traduci.Trad("In pausa", "ENG"))
+        Assert.Equal("Nessuna", Traduci.Trad("Nessuna", "ITA"))
+    End Sub
+
+    <Fact> Public Sub TradAPPMetteLeDidascalieNellaLingua()
+        Prepara(New String() {Coda1})
+        Dim f As New frmMain
+        Generale.Lingua = New Italiano
+        Traduci.TradAPP(f)
+        Assert.Equal("Stampa Selezionati", f.XPlklStampaSel.Text)
+        Assert.Equal("Azioni", f.XpTBAzioni.HeaderText)
+        Assert.Equal("Ripristina", f.mnuRiprstina.Text)
+        Generale.Lingua = New Inglese
+        Traduci.TradAPP(f)
+        Assert.Equal("Print Selected", f.XPlklStampaSel.Text)
+        Assert.Equal("Actions", f.XpTBAzioni.HeaderText)
+        Assert.Equal("The easy way to save paper, ink and money", f.npMain.FooterText)
+    End Sub
+
+    <Fact> Public Sub CodiceOKRifiutaUnCodiceVuotoOSbagliato()
+        Prepara(New String() {Coda1})
+        SaveSetting(App, "Config", "RegKey", "")
+        Assert.False(PaperSaver.NET.Keys.CodiceOK)
+        SaveSetting(App, "Config", "RegKey", "0123-4567-89AB")
+        Assert.False(PaperSaver.NET.Keys.CodiceOK)
+    End Sub
+
+    <Fact> Public Sub VerificaDemoValeFinoAllUltimoGiorno()
+        Prepara(New String() {Coda1})
+        For Each scaduta As String In New String() {Today.AddDays(-1).ToString("yyyy-MM-dd"), "", "not a date"}
+            SaveSetting(App, "Config", "RegKey", scaduta)
+            Assert.False(PaperSaver.NET.Keys.VerificaDemo)
+        Next
+        SaveSetting(App, "Config", "RegKey", Today.ToString("yyyy-MM-dd"))
+        Assert.True(PaperSaver.NET.Keys.VerificaDemo)
+    End Sub
+
+    <Fact> Public Sub RegistratoreRifiutaUnCodiceSbagliatoERimetteLaChiave()
+        Prepara(New String() {Coda1})
+        Dim ultimo As String = Today.AddDays(10).ToString("yyyy-MM-dd")
+        SaveSetting(App, "Config", "Type", "Demo")
+        SaveSetting(App, "Config", "RegKey", ultimo)
+        Dim f As New frmRegistratore
+        f.Show()
+        Assert.Equal("Trial: 10 days remaining", f.lblDemo.Text)
+
+        f.txtCodice.Text = "0123-4567-89AB"
+        f.cmdRegistra.PerformClick()
+
+        Assert.Equal(New String() {"License corrupted"}, Messaggi)
+        Assert.Equal(ultimo, GetSetting(App, "Config", "RegKey"))
+        Assert.Equal("Demo", GetSetting(App, "Config", "Type"))
+        Assert.True(f.Visible)
+    End Sub
+
+    <Fact> Public Sub LaFinestraSiApreConStampanteColonneLinguaEPosizione()
+        Prepara(New String() {Coda1, Coda2}, New String() {"Documento", "ID Processo"})
+        Generale.Lang = "ITA"
+        SaveSetting(App, "Panel", "Left", 50)
+        SaveSetting(App, "Panel", "Top", 60)
+        SaveSetting(App, "Panel", "Width", 700)
+        SaveSetting(App, "Panel", "Height", 400)
+        Dim f As New frmMain
+        f.Show()
+
+        Assert.Equal(Coda1, Generale.Stampante.Printer)
+        Assert.Equal(New String() {"Documento", "ID Processo"}, f.lstJobs.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
+        Assert.Equal("Azioni", f.XpTBAzioni.HeaderText)
+        Assert.Equal(New Drawing.Rectangle(50, 60, 700, 400), f.Bounds)
+        Assert.Empty(Messaggi)
+    End Sub
+
+End Class
