@@ -408,7 +408,7 @@ Public Class frmMain
                 Stampante.DaStampare.Add(lvItem.Tag, lvItem.Tag)
             End If
             If CheckDaEliminare(lvItem.Tag) Then
-                Stampante.DaEliminare.Remove(lvItem.Tag)
+                Stampante.DaEliminare.Remove(CStr(lvItem.Tag))
             End If
             Stampante.pr.Jobs.ControlResume(lvItem.Tag)
         Next
@@ -428,7 +428,7 @@ Public Class frmMain
                 Stampante.DaEliminare.Add(lvItem.Tag, lvItem.Tag)
             End If
             If CheckDaStampare(lvItem.Tag) Then
-                Stampante.DaStampare.Remove(lvItem.Tag)
+                Stampante.DaStampare.Remove(CStr(lvItem.Tag))
             End If
             Stampante.pr.Jobs.ControlCancel(lvItem.Tag)
         Next
@@ -442,7 +442,7 @@ Public Class frmMain
                 Stampante.DaStampare.Add(lvItem.Tag, lvItem.Tag)
             End If
             If CheckDaEliminare(lvItem.Tag) Then
-                Stampante.DaEliminare.Remove(lvItem.Tag)
+                Stampante.DaEliminare.Remove(CStr(lvItem.Tag))
             End If
             Stampante.pr.Jobs.ControlResume(lvItem.Tag)
         Next
@@ -456,7 +456,7 @@ Public Class frmMain
                 Stampante.DaEliminare.Add(lvItem.Tag, lvItem.Tag)
             End If
             If CheckDaStampare(lvItem.Tag) Then
-                Stampante.DaStampare.Remove(lvItem.Tag)
+                Stampante.DaStampare.Remove(CStr(lvItem.Tag))
             End If
             Stampante.pr.Jobs.ControlCancel(lvItem.Tag)
         Next
@@ -536,11 +536,11 @@ Public Class frmMain
         Dim lvItem As ListViewItem
         For Each lvItem In lstJobs.SelectedItems
             Try
-                Stampante.DaStampare.Remove(lvItem.Tag)
+                Stampante.DaStampare.Remove(CStr(lvItem.Tag))
             Catch ex As Exception
             End Try
             Try
-                Stampante.DaEliminare.Remove(lvItem.Tag)
+                Stampante.DaEliminare.Remove(CStr(lvItem.Tag))
             Catch ex As Exception
             End Try
 

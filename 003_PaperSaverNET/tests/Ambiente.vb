@@ -50,6 +50,22 @@ Friend Module Ambiente
         Attendi(Function() Now >= fine, 60)
     End Sub
 
+    ''' <summary>
+    ''' Calls a method of the object, its event handlers and protected On... methods too, as a
+    ''' user's click or the control itself would.
+    ''' </summary>
+    Friend Sub Evento(ByVal oggetto As Object, ByVal metodo As String, ByVal ParamArray argomenti() As Object)
+        oggetto.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(oggetto, argomenti)
+    End Sub
+
+    Friend Sub Collega(ByVal link As LinkLabel)
+        Evento(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
+    End Sub
+
+    Friend Function Riga(ByVal f As frmMain, ByVal id As Integer) As ListViewItem
+        Return f.lstJobs.Items.Cast(Of ListViewItem).FirstOrDefault(Function(r) r.Tag = id)
+    End Function
+
     Friend Function Comando(ByVal nome As String, ByVal argomenti As String) As String
         Dim psi As New ProcessStartInfo(nome, argomenti)
         psi.UseShellExecute = False
@@ -70,11 +86,11 @@ Friend Module Ambiente
     End Function
 
     ''' <summary>
-    ''' The job's state as CUPS has it: pending, held, processing, canceled, completed, ...
+    ''' The job's state as CUPS has it: pending, pending-held, processing, canceled, completed, ...
     ''' </summary>
     Friend Function Stato(ByVal id As Integer) As String
         Dim risposta As String = Comando("ipptool", "-tv ipp://localhost/jobs/" & id & " get-job-attributes.test")
-        Return Text.RegularExpressions.Regex.Match(risposta, "job-state \(enum\) = (\w+)").Groups(1).Value
+        Return Text.RegularExpressions.Regex.Match(risposta, "job-state \(enum\) = ([\w-]+)").Groups(1).Value
     End Function
 
     Friend Function InPausa(ByVal coda As String) As Boolean
