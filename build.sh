@@ -7,6 +7,6 @@ dotnet build PaperSaver.slnx -nologo -v q
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 status=0
 for t in */tests/bin/Debug/net48/*.Tests.dll; do
-  mono "$runner" "$t" -parallel none || status=1
+  mono "$runner" "$t" -parallel none -noappdomain || status=1
 done
 exit $status

@@ -565,8 +565,12 @@ Public Class frmMain
 
     Private Sub mnuRiprstina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRiprstina.Click
         PopolaListView()
+        ' Mono raises Resize while showing the window, before it reads as restored, and none after
+        Me.AbilitaResize = False
         Me.Visible = True
         Me.WindowState = FormWindowState.Normal
+        Me.AbilitaResize = True
+        Me.tmrView.Enabled = True
     End Sub
 
     Private Sub XPlklStampaSel_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XPlklStampaSel.LinkClicked
@@ -606,9 +610,12 @@ Public Class frmMain
     ''' </summary>
     Private Sub nico_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles nico.DoubleClick
         PopolaListView()
+        Me.AbilitaResize = False
         Me.Visible = True
         Me.WindowState = FormWindowState.Normal
         Me.Show()
+        Me.AbilitaResize = True
+        Me.tmrView.Enabled = True
     End Sub
 
     Private Sub ctxICO_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxICO.Popup

@@ -11,17 +11,18 @@ Public Class AvvioTests
 
     <Fact> Public Sub TradAPPMetteLeDidascalieNellaLingua()
         Prepara(New String() {Coda1})
-        Dim f As New frmMain
-        Generale.Lingua = New Italiano
-        Traduci.TradAPP(f)
-        Assert.Equal("Stampa Selezionati", f.XPlklStampaSel.Text)
-        Assert.Equal("Azioni", f.XpTBAzioni.HeaderText)
-        Assert.Equal("Ripristina", f.mnuRiprstina.Text)
-        Generale.Lingua = New Inglese
-        Traduci.TradAPP(f)
-        Assert.Equal("Print Selected", f.XPlklStampaSel.Text)
-        Assert.Equal("Actions", f.XpTBAzioni.HeaderText)
-        Assert.Equal("The easy way to save paper, ink and money", f.npMain.FooterText)
+        Using f As New frmMain
+            Generale.Lingua = New Italiano
+            Traduci.TradAPP(f)
+            Assert.Equal("Stampa Selezionati", f.XPlklStampaSel.Text)
+            Assert.Equal("Azioni", f.XpTBAzioni.HeaderText)
+            Assert.Equal("Ripristina", f.mnuRiprstina.Text)
+            Generale.Lingua = New Inglese
+            Traduci.TradAPP(f)
+            Assert.Equal("Print Selected", f.XPlklStampaSel.Text)
+            Assert.Equal("Actions", f.XpTBAzioni.HeaderText)
+            Assert.Equal("The easy way to save paper, ink and money", f.npMain.FooterText)
+        End Using
     End Sub
 
     <Fact> Public Sub CodiceOKRifiutaUnCodiceVuotoOSbagliato()

@@ -5,7 +5,7 @@ Public Class FinestraTests
         Prepara(stampanti, New String() {"Document"})
         Dim f As New frmMain
         f.Show()
-        Assert.True(Attendi(Function() InPausa(stampanti(0))))
+        Assert.True(Attendi(Function() stampanti.All(AddressOf InPausa)))
         Return f
     End Function
 
@@ -50,14 +50,12 @@ Public Class FinestraTests
         Assert.True(Attendi(Function() Not f.Visible))
         Assert.False(f.tmrView.Enabled)
         Evento(f, "nico_DoubleClick", f.nico, EventArgs.Empty)
-        Assert.True(f.Visible, "a")
-        Assert.True(f.tmrView.Enabled, "b")
+        Assert.True(Attendi(Function() f.Visible And f.WindowState = FormWindowState.Normal And f.tmrView.Enabled))
 
         f.WindowState = FormWindowState.Minimized
-        Assert.True(Attendi(Function() Not f.Visible), "c")
+        Assert.True(Attendi(Function() Not f.Visible))
         f.mnuRiprstina.PerformClick()
-        Assert.True(f.Visible, "d")
-        Assert.Equal(FormWindowState.Normal, f.WindowState)
+        Assert.True(Attendi(Function() f.Visible And f.WindowState = FormWindowState.Normal And f.tmrView.Enabled))
 
         Dim aperta As Form = Nothing
         Dialoghi.Enqueue(Sub(d As Form)
