@@ -97,6 +97,18 @@ Friend Module Ambiente
         Return Comando("lpstat", "-p " & coda).Contains("disabled")
     End Function
 
+    ''' <summary>
+    ''' The main window on the given printers with the Document column, once their pollers have
+    ''' paused the queues.
+    ''' </summary>
+    Friend Function Finestra(ByVal ParamArray stampanti() As String) As frmMain
+        Prepara(stampanti, New String() {"Document"})
+        Dim f As New frmMain
+        f.Show()
+        Assert.True(Attendi(Function() stampanti.All(AddressOf InPausa)))
+        Return f
+    End Function
+
     ' The registry keys the program uses, as they were before the test
     Private Copia As New List(Of Object())
 

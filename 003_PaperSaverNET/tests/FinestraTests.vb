@@ -1,14 +1,6 @@
 Public Class FinestraTests
     Inherits Prova
 
-    Private Function Finestra(ByVal ParamArray stampanti() As String) As frmMain
-        Prepara(stampanti, New String() {"Document"})
-        Dim f As New frmMain
-        f.Show()
-        Assert.True(Attendi(Function() stampanti.All(AddressOf InPausa)))
-        Return f
-    End Function
-
     <Fact> Public Sub CambiareStampanteMostraLAltraCoda()
         Dim f As frmMain = Finestra(Coda1, Coda2)
         Dim id As Integer = Lp(Coda2, "Altrove")

@@ -1,15 +1,6 @@
 Public Class LavoriTests
     Inherits Prova
 
-    ' The main window on the given printers, with the Document column, its queue paused by the poller
-    Private Function Finestra(ByVal ParamArray stampanti() As String) As frmMain
-        Prepara(stampanti, New String() {"Document"})
-        Dim f As New frmMain
-        f.Show()
-        Assert.True(Attendi(Function() InPausa(stampanti(0))))
-        Return f
-    End Function
-
     <Fact> Public Sub IlPollerTrattieneINuoviLavoriSalvoStampaDiretta()
         Prepara(New String() {Coda1})
         Generale.ArrayFromRegistry()

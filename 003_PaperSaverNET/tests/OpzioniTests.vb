@@ -4,10 +4,7 @@ Public Class OpzioniTests
     Private f As frmMain
 
     Private Function Opzioni() As frmOpzioni
-        Prepara(New String() {Coda1}, New String() {"Document"})
-        f = New frmMain
-        f.Show()
-        Assert.True(Attendi(Function() InPausa(Coda1)))
+        f = Finestra(Coda1)
         Dim opz As New frmOpzioni
         opz.frmMain = f
         opz.Show()
