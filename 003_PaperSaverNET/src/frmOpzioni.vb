@@ -176,7 +176,7 @@ Partial Public Class frmOpzioni
         Generale.menuFromArray(Me.frmMain)
         Me.frmMain.nico.ContextMenu = Me.frmMain.ctxICO
 
-        Generale.Stampante.pr.DeviceName = Generale.NomeStampante
+        If Not Generale.Stampante Is Nothing Then Generale.Stampante.pr.DeviceName = Generale.NomeStampante
 
         'Scrivo registro
         SaveSetting("PaperSaver.NET MP", "Config", "Timing", Me.nudEliminaDopo.Text)

@@ -142,6 +142,7 @@ Friend Module Ambiente
         Generale.Lang = "ENG"
         Generale.Lingua = New Inglese
         Generale.Timing = 0
+        Generale.Stampante = Nothing
         Messaggi.Clear()
         Risposte.Clear()
         Dialoghi.Clear()

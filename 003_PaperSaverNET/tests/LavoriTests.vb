@@ -60,7 +60,7 @@ Public Class LavoriTests
                          End Sub)
         f.Show()
 
-        Assert.Equal("No columns selected", Messaggi(0))
+        Assert.Equal(New String() {"No columns selected"}, Messaggi)
         Assert.Equal("Document", f.lstJobs.Columns(0).Text)
         Assert.True(f.Visible)
     End Sub

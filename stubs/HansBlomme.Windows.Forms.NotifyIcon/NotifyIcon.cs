@@ -19,6 +19,8 @@ namespace HansBlomme.Windows.Forms
         public NotifyIcon(IContainer container)
         {
             container.Add(this);
+            // Mono's tray icon calls X from its finalizer, which hangs the process at exit
+            GC.SuppressFinalize(tray);
             tray.DoubleClick += (s, e) => DoubleClick?.Invoke(this, e);
         }
 
