@@ -34,7 +34,7 @@ Friend Module Ambiente
     ''' <summary>
     ''' Runs the message loop, so timers tick, until the condition holds or the time runs out.
     ''' </summary>
-    Friend Function Attendi(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Integer = 15) As Boolean
+    Friend Function Attendi(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Double = 15) As Boolean
         Dim fine As Date = Now.AddSeconds(secondi)
         Do
             Application.DoEvents()
@@ -45,9 +45,7 @@ Friend Module Ambiente
     End Function
 
     Friend Sub Pompa(ByVal secondi As Double)
-        Attendi(Function() False, 0)
-        Dim fine As Date = Now.AddSeconds(secondi)
-        Attendi(Function() Now >= fine, 60)
+        Attendi(Function() False, secondi)
     End Sub
 
     ''' <summary>

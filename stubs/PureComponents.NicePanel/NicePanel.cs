@@ -15,7 +15,6 @@ namespace PureComponents.NicePanel
         string headerText = "", footerText = "";
         PanelStyle style = new PanelStyle();
         HeaderButton? pressed;
-        Point? dragFrom;
 
         public NicePanel()
         {
@@ -176,16 +175,6 @@ namespace PureComponents.NicePanel
         {
             base.OnMouseDown(e);
             pressed = ButtonAt(e.Location);
-            bool drag = pressed == null && MouseMoveTarget != MouseMoveTarget.None && HeaderRect.Contains(e.Location);
-            dragFrom = drag ? e.Location : (Point?)null;
-        }
-
-        protected override void OnMouseMove(MouseEventArgs e)
-        {
-            base.OnMouseMove(e);
-            var form = FindForm();
-            if (dragFrom.HasValue && e.Button == MouseButtons.Left && form != null && form.WindowState == FormWindowState.Normal)
-                form.Location += new Size(e.X - dragFrom.Value.X, e.Y - dragFrom.Value.Y);
         }
 
         protected override void OnMouseUp(MouseEventArgs e)
@@ -193,7 +182,6 @@ namespace PureComponents.NicePanel
             base.OnMouseUp(e);
             var form = FindForm();
             var button = ButtonAt(e.Location);
-            dragFrom = null;
             if (form == null || button != pressed)
                 return;
             pressed = null;
