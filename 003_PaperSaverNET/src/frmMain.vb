@@ -12,7 +12,9 @@ Public Class frmMain
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        ShowInTaskbar = True
+        ' Mono hangs when ShowInTaskbar changes in Load on a minimized start, so it is set here,
+        ' before the window exists
+        ShowInTaskbar = GetSetting("PaperSaver.NET MP", "Config", "RunMinimized", 0) <> 1
     End Sub
 
     Private Sub tmrView_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrView.Tick

@@ -78,4 +78,20 @@ Public Class AvvioTests
         Assert.Empty(Messaggi)
     End Sub
 
+    <Fact> Public Sub AvvioRidottoTrattieneILavoriEMostraLaListaDallIcona()
+        Prepara(New String() {Coda1}, New String() {"Document"})
+        SaveSetting(App, "Config", "RunMinimized", 1)
+        Dim f As New frmMain
+        f.Show()
+        Assert.True(Attendi(Function() InPausa(Coda1)))
+        Dim id As Integer = Lp(Coda1, "Ridotto")
+        Assert.True(Attendi(Function() Stato(id) = "pending-held"))
+        Assert.False(f.Visible Or f.ShowInTaskbar Or f.tmrView.Enabled)
+
+        Evento(f, "nico_DoubleClick", f.nico, EventArgs.Empty)
+        Assert.True(Attendi(Function() f.Visible And f.lstJobs.Items.Count = 1))
+        Assert.Equal(id, f.lstJobs.Items(0).Tag)
+        Assert.Empty(Messaggi)
+    End Sub
+
 End Class
