@@ -112,17 +112,16 @@ Partial Public Class frmOpzioni
 
         Dim Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings\PaperSaver.NET MP\Printers", True)
         Dim subKey As String
-        ' Deletes the stored entry of every printer moved back to the unselected list. An entry
-        ' with PrintDirectly "1" gets ControlResume first.
+        ' Deletes the stored entry of every printer moved back to the unselected list, after
+        ' resuming that printer, which its poller may have paused.
         For Each subKey In Reg.GetSubKeyNames
             Dim Chiave As Microsoft.Win32.RegistryKey = Reg.OpenSubKey(subKey)
             Dim stmp As String
             For Each stmp In Me.lstStampantiFuori.Items
                 If stmp = Chiave.GetValue("Printer") Then
-                    If Chiave.GetValue("PrintDirectly", 0) = "1" Then
-                        Dim pr As New PrnCommand.CPrinterInfo
-                        pr.ControlResume()
-                    End If
+                    Dim pr As New PrnCommand.CPrinterInfo
+                    pr.DeviceName = stmp
+                    pr.ControlResume()
                     Reg.DeleteSubKey(subKey)
                 End If
             Next

@@ -3,8 +3,8 @@ Public Class OpzioniTests
 
     Private f As frmMain
 
-    Private Function Opzioni() As frmOpzioni
-        f = Finestra(Coda1)
+    Private Function Opzioni(ByVal ParamArray stampanti() As String) As frmOpzioni
+        f = Finestra(stampanti)
         Dim opz As New frmOpzioni
         opz.frmMain = f
         opz.Show()
@@ -16,7 +16,7 @@ Public Class OpzioniTests
     End Function
 
     <Fact> Public Sub OKRifiutaSenzaStampanteTempoOColonne()
-        Dim opz As frmOpzioni = Opzioni()
+        Dim opz As frmOpzioni = Opzioni(Coda1)
         opz.cmdAllLeft.PerformClick()
         Assert.Empty(opz.lstSelezionate.Items)
         opz.cmdOK.PerformClick()
@@ -34,7 +34,7 @@ Public Class OpzioniTests
     End Sub
 
     <Fact> Public Sub OKSalvaTuttoERifaStampantiEColonne()
-        Dim opz As frmOpzioni = Opzioni()
+        Dim opz As frmOpzioni = Opzioni(Coda1)
         opz.lstStampantiFuori.SelectedItem = Coda2
         Evento(opz, "lstStampantiFuori_DoubleClick", opz.lstStampantiFuori, EventArgs.Empty)
         opz.nudEliminaDopo.Text = "5"
@@ -62,8 +62,20 @@ Public Class OpzioniTests
         Assert.True(Attendi(Function() Stato(id) = "completed"))
     End Sub
 
+    <Fact> Public Sub OKRiprendeLaStampanteTolta()
+        Dim opz As frmOpzioni = Opzioni(Coda1, Coda2)
+        opz.lstSelezionate.SelectedItem = Coda2
+        opz.cmdOneLeft.PerformClick()
+        opz.cmdOK.PerformClick()
+
+        Assert.Equal(New String() {Coda1}, Voci(f.cbxStampanti.Items))
+        Assert.True(Attendi(Function() Not InPausa(Coda2)))
+        Dim id As Integer = Lp(Coda2, "Libera")
+        Assert.True(Attendi(Function() Stato(id) = "completed"))
+    End Sub
+
     <Fact> Public Sub AnnullaNonCambiaNulla()
-        Dim opz As frmOpzioni = Opzioni()
+        Dim opz As frmOpzioni = Opzioni(Coda1)
         opz.lstSelezionate.SelectedItem = Coda1
         opz.cmdOneLeft.PerformClick()
         opz.nudEliminaDopo.Text = "9"
