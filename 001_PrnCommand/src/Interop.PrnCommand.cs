@@ -101,7 +101,7 @@ namespace PrnCommand {
         public void remove_PrinterAdded(__CPrinters_PrinterAddedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int len = m_aEventSinkHelpers.Count;
+                int len = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for( int i = 0; i < len; i++){
                  __CPrinters_SinkHelper tmp = (__CPrinters_SinkHelper)m_aEventSinkHelpers[i];
                     if( (tmp.m_PrinterAddedDelegate != null) 
@@ -221,7 +221,7 @@ namespace PrnCommand {
         paNetwork = 16,
         paHidden = 32,
         paLocal = 64,
-        paEnableDevQ = 65,
+        paEnableDevQ = 128,
     }
 
     /// <summary>

@@ -58,6 +58,7 @@ public class EventProviderTests
     {
         var cp = new ConnectionPoint();
         var events = Provider(cp);
+        events.PrinterAdded -= n => { };
         events.PrinterAdded += n => { };
 
         events.PrinterAdded -= n => { };
