@@ -81,7 +81,8 @@ Module Generale
                 If Not s Is Nothing Then s.Dispose()
             Next
         End If
-        ReDim arrStampanti(0)
+        ' Starts empty, so with no printer still installed no empty entry is left in it.
+        ReDim arrStampanti(-1)
         regKey = Microsoft.Win32.Registry.CurrentUser
         ' Opened writable because subkeys of printers that are no longer installed are deleted
         ' below.
@@ -129,7 +130,9 @@ Module Generale
                 arrStampanti(n).DaStampare = New Collection
                 n += 1
             End If
+            rkPrinter.Close()
         Next
+        regPrinters.Close()
     End Sub
 
     Friend Sub menuFromArray(ByVal f As frmMain)
@@ -140,8 +143,8 @@ Module Generale
             f.cbxStampanti.Items.Add(m.Printer)
             n += 1
         Next
-        ' Selects the first printer and needs at least one item in the list.
-        f.cbxStampanti.SelectedItem = f.cbxStampanti.Items.Item(0)
+        ' Selects the first printer, if there is one.
+        If f.cbxStampanti.Items.Count > 0 Then f.cbxStampanti.SelectedItem = f.cbxStampanti.Items.Item(0)
     End Sub
 
     Public Sub LanciaMain(Optional ByVal HideReg As Boolean = False)

@@ -27,6 +27,8 @@ Public Class frmMain
     ''' whose job has left the queue, update rows still queued, then append new jobs.
     ''' </summary>
     Friend Sub PopolaListView()
+        ' With no watched printer installed there is no queue to show.
+        If Generale.Stampante Is Nothing Then Exit Sub
         Try
             'populate list view info for each printer
             Dim add As Boolean
@@ -326,10 +328,10 @@ Public Class frmMain
             End If
         Next
 
-        ' With no visible column the list has nothing to show. The user must pick columns in the
-        ' options dialog, and Cancel ends the whole process.
-        If lstJobs.Columns.Count = 0 Then
-            MsgBox(Lingua.s36, MsgBoxStyle.Exclamation, "PaperSaver.NET")
+        ' With no visible column, or no watched printer still installed, the list has nothing to
+        ' show. The user must pick them in the options dialog, and Cancel ends the whole process.
+        If lstJobs.Columns.Count = 0 Or cbxStampanti.Items.Count = 0 Then
+            MsgBox(IIf(cbxStampanti.Items.Count = 0, Lingua.s27, Lingua.s36), MsgBoxStyle.Exclamation, "PaperSaver.NET")
             Dim opz As New frmOpzioni
             opz.frmMain = Me
             If opz.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
@@ -689,9 +691,12 @@ Public Class frmMain
             Dim TK As Microsoft.Win32.RegistryKey = TKP.OpenSubKey(st, True)
             If TK.GetValue("Printer") = Me.cbxStampanti.SelectedItem Then
                 TK.SetValue("PrintDirectly", PrintDirectly)
+                TK.Close()
                 Exit For
             End If
+            TK.Close()
         Next
+        TKP.Close()
         Me.tmrView.Enabled = True
     End Sub
 

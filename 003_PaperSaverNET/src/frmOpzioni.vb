@@ -125,6 +125,7 @@ Partial Public Class frmOpzioni
                     Reg.DeleteSubKey(subKey)
                 End If
             Next
+            Chiave.Close()
         Next
 
         Dim ultImp As Int32
@@ -152,19 +153,23 @@ Partial Public Class frmOpzioni
                 Dim Chiave As Microsoft.Win32.RegistryKey = Reg.OpenSubKey(subKey)
                 If stmp1 = Chiave.GetValue("Printer") Then
                     Found = True
+                    Chiave.Close()
                     Exit For
                 End If
+                Chiave.Close()
             Next
 
             If Found = False Then
                 Dim dummy As Microsoft.Win32.RegistryKey = Reg.CreateSubKey(iNum)
                 dummy.SetValue("Printer", stmp1)
                 dummy.SetValue("PrintDirectly", "0")
+                dummy.Close()
                 iNum = iNum + 1
             End If
         Next
 
         Reg.Flush()
+        Reg.Close()
 
         ' The array is reloaded from the registry before the menus are rebuilt from it.
         Generale.ArrayFromRegistry()

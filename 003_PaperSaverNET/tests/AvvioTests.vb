@@ -78,6 +78,23 @@ Public Class AvvioTests
         Assert.Empty(Messaggi)
     End Sub
 
+    <Fact> Public Sub SenzaStampanteInstallataChiedeLeOpzioni()
+        Prepara(New String() {"PS_TOLTA"}, New String() {"Document"})
+        Dialoghi.Enqueue(Sub(opz As frmOpzioni)
+                             opz.lstStampantiFuori.SelectedItem = Coda1
+                             opz.cmdOneRight.PerformClick()
+                             opz.cmdOK.PerformClick()
+                         End Sub)
+        Dim f As New frmMain
+        f.Show()
+
+        Assert.Equal(New String() {"Select a printer"}, Messaggi)
+        Assert.Equal(New Object() {Coda1}, f.cbxStampanti.Items.Cast(Of Object))
+        Assert.True(Attendi(Function() InPausa(Coda1)))
+        Dim id As Integer = Lp(Coda1, "Dopo")
+        Assert.True(Attendi(Function() f.lstJobs.Items.Count = 1 AndAlso Stato(id) = "pending-held"))
+    End Sub
+
     <Fact> Public Sub AvvioRidottoTrattieneILavoriEMostraLaListaDallIcona()
         Prepara(New String() {Coda1}, New String() {"Document"})
         SaveSetting(App, "Config", "RunMinimized", 1)
