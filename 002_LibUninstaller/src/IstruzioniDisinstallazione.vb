@@ -51,13 +51,18 @@ Imports Microsoft.Win32
         ' value, so "C" and "T" are always written.
         rkSoftware.SetValue("C", GetSetting("PaperSaver.NET MP", "Config", "RegKey"))
         rkSoftware.SetValue("T", GetSetting("PaperSaver.NET MP", "Config", "Type"))
+        rkSoftware.Close()
 
         Try
             ' DeleteSetting throws for a missing section, so this block stops at the first absent
-            ' one.
+            ' one; the application key is deleted in its own block below.
             DeleteSetting("PaperSaver.NET MP", "Config")
             DeleteSetting("PaperSaver.NET MP", "Columns")
             DeleteSetting("PaperSaver.NET MP", "Panel")
+        Catch exc As Exception
+        End Try
+
+        Try
             DeleteSetting("PaperSaver.NET MP")
         Catch exc As Exception
             ' Non ci sono chiavi di registro
@@ -66,10 +71,11 @@ Imports Microsoft.Win32
         Try
             ' ***************************************************
             Dim rkLocalMachine_Programmi As RegistryKey = Registry.LocalMachine
-            ' OpenSubKey returns Nothing when the Run key is absent, and DeleteValue throws for a
-            ' missing value. The Catch handles both.
+            ' OpenSubKey returns Nothing when the Run key is absent, which the Catch handles. A
+            ' missing value is ignored.
             Dim rkSoftware_Programmi As RegistryKey = rkLocalMachine_Programmi.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            rkSoftware_Programmi.DeleteValue("PaperSaver.NET MP")
+            rkSoftware_Programmi.DeleteValue("PaperSaver.NET MP", False)
+            rkSoftware_Programmi.Close()
         Catch exc As Exception
             ' Non ci sono chiavi di registro
         End Try

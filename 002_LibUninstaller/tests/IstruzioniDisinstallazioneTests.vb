@@ -90,14 +90,13 @@ Public Class IstruzioniDisinstallazioneTests
         Assert.Null(Registry.LocalMachine.OpenSubKey(Avvio).GetValue(App))
     End Sub
 
-    <Fact> Public Sub SezioneMancanteFermaLeEliminazioni()
+    <Fact> Public Sub SezioneMancanteNonLasciaImpostazioni()
         SaveSetting(App, "Config", "RegKey", "ABCD-1234")
         SaveSetting(App, "Panel", "Height", "80")
 
         ' Columns and the Run value are missing: no error escapes.
         Call New Host().Disinstalla()
 
-        Assert.Null(Registry.CurrentUser.OpenSubKey(Impostazioni & "\Config"))
-        Assert.Equal("80", GetSetting(App, "Panel", "Height"))
+        Assert.Null(Registry.CurrentUser.OpenSubKey(Impostazioni))
     End Sub
 End Class
