@@ -78,7 +78,7 @@ Module Generale
         ' The pollers of the entries being replaced stop, or they would keep holding jobs.
         If Not arrStampanti Is Nothing Then
             For Each s As sStampanti In arrStampanti
-                If Not s Is Nothing Then s.Dispose()
+                s.Dispose()
             Next
         End If
         ' Starts empty, so with no printer still installed no empty entry is left in it.

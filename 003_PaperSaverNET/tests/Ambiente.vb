@@ -166,7 +166,7 @@ Friend Module Ambiente
     Friend Sub Ripristina()
         If Not Generale.arrStampanti Is Nothing Then
             For Each s As Generale.sStampanti In Generale.arrStampanti
-                If Not s Is Nothing Then s.Dispose()
+                s.Dispose()
             Next
             Generale.arrStampanti = Nothing
         End If
