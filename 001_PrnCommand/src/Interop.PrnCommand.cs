@@ -26,7 +26,6 @@ namespace PrnCommand {
         {
             if( m_PrinterAddedDelegate != null){
                 m_PrinterAddedDelegate(deviceName);
-                return;
             }
         }
 
@@ -35,8 +34,6 @@ namespace PrnCommand {
             m_PrinterAddedDelegate = null;
         }
     }
-
-    #pragma warning disable 1591
 
     internal sealed partial class __CPrinters_EventProvider : __CPrinters_Event, System.IDisposable {
         
@@ -60,7 +57,7 @@ namespace PrnCommand {
             // The connection point is looked up by the interface ID held in these bytes;
             // FindConnectionPoint fails if the source object exposes no connection point for that
             // ID, so Init throws and no sink is registered.
-            System.Guid tmp_guid = new System.Guid(new byte[] { (byte)0xAB, (byte)0x17, (byte)0xC5, (byte)0x62, (byte)0x55, (byte)0xC5, (byte)0x94, (byte)0x4C, (byte)0xA7, (byte)0x0A, (byte)0x58, (byte)0x1B, (byte)0xAE, (byte)0x95, (byte)0xC4, (byte)0x53 });
+            System.Guid tmp_guid = new System.Guid(new byte[] { 0xAB, 0x17, 0xC5, 0x62, 0x55, 0xC5, 0x94, 0x4C, 0xA7, 0x0A, 0x58, 0x1B, 0xAE, 0x95, 0xC4, 0x53 });
             m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out tempConnectionPoint);
             m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
