@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports PrnCommand
 
 Module Generale
@@ -92,14 +91,12 @@ Module Generale
         Dim strSubKeys As String() = regPrinters.GetSubKeyNames()
         Dim strSubKey As String
         Dim rkPrinter As Microsoft.Win32.RegistryKey
-        Dim pd As PrintDialog
         Dim strSchg As String, blnPrinterFind As Boolean, strSprv As String
         Dim n As Integer
 
         For Each strSubKey In strSubKeys
             rkPrinter = regPrinters.OpenSubKey(strSubKey)
             strSchg = CType(rkPrinter.GetValue("Printer"), String)
-            pd = New PrintDialog
             blnPrinterFind = False
 
             ' Exact string match against the installed printer names; a printer that was
@@ -136,12 +133,10 @@ Module Generale
     End Sub
 
     Friend Sub menuFromArray(ByVal f As frmMain)
-        Dim n As Integer
         Dim m As sStampanti
 
         For Each m In arrStampanti
             f.cbxStampanti.Items.Add(m.Printer)
-            n += 1
         Next
         ' Selects the first printer, if there is one.
         If f.cbxStampanti.Items.Count > 0 Then f.cbxStampanti.SelectedItem = f.cbxStampanti.Items.Item(0)

@@ -1,12 +1,8 @@
-Imports System.Threading
-Imports System.Management
-Imports Microsoft.Win32.RegistryKey
 Imports Microsoft.Win32
 Imports PaperSaver.NET.Generale
 
 Public Class frmMain
 
-    Dim NonUscire As Boolean
     Dim AbilitaResize As Boolean = False
 
     Public Sub New()
