@@ -501,16 +501,16 @@ Public Class frmMain
     ''' caption and flips its flag between 0 and 1 with the check mark.
     ''' </summary>
     Friend Sub mnuPrintDirectly(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim puttana As MenuItem = CType(sender, MenuItem)
-        Dim pappa As sStampanti
-        For Each pappa In arrStampanti
-            If pappa.Printer = puttana.Text Then
-                If pappa.PrintDirectly = 1 Then
-                    pappa.PrintDirectly = 0
-                    puttana.Checked = False
+        Dim mnu As MenuItem = CType(sender, MenuItem)
+        Dim j As sStampanti
+        For Each j In arrStampanti
+            If j.Printer = mnu.Text Then
+                If j.PrintDirectly = 1 Then
+                    j.PrintDirectly = 0
+                    mnu.Checked = False
                 Else
-                    pappa.PrintDirectly = 1
-                    puttana.Checked = True
+                    j.PrintDirectly = 1
+                    mnu.Checked = True
                 End If
             End If
         Next
@@ -532,7 +532,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub mnuSospendi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSospendi.Click
         'sospendo i job selezionati
-        Dim ggg As New PrnCommand.CPrinterJobs
+        Dim jobs As New PrnCommand.CPrinterJobs
         Dim lvItem As ListViewItem
         For Each lvItem In lstJobs.SelectedItems
             Try
@@ -544,9 +544,9 @@ Public Class frmMain
             Catch ex As Exception
             End Try
 
-            ggg.ControlPause(lvItem.Tag)
+            jobs.ControlPause(lvItem.Tag)
         Next
-        ggg = Nothing
+        jobs = Nothing
     End Sub
 
     ''' <summary>
