@@ -160,10 +160,10 @@ Partial Public Class frmOpzioni
             Next
 
             If Found = False Then
-                Dim dummy As Microsoft.Win32.RegistryKey = Reg.CreateSubKey(iNum)
-                dummy.SetValue("Printer", stmp1)
-                dummy.SetValue("PrintDirectly", "0")
-                dummy.Close()
+                Dim NuovaChiave As Microsoft.Win32.RegistryKey = Reg.CreateSubKey(iNum)
+                NuovaChiave.SetValue("Printer", stmp1)
+                NuovaChiave.SetValue("PrintDirectly", "0")
+                NuovaChiave.Close()
                 iNum = iNum + 1
             End If
         Next
