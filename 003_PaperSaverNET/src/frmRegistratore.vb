@@ -59,8 +59,8 @@ Partial Public Class frmRegistratore
     Private Sub frmRegistratore_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' La finestra principale si era ridotta a icona per aprire questa
         If MainAperto Then
-            fMain.Visible = True
-            fMain.WindowState = FormWindowState.Normal
+            ' Come la voce Ripristina dell'icona, che sotto Mono riaccende anche il timer
+            fMain.mnuRiprstina.PerformClick()
         End If
     End Sub
 End Class

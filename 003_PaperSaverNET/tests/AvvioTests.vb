@@ -44,7 +44,7 @@ Public Class AvvioTests
     End Sub
 
     <Fact> Public Sub RegistratoreRifiutaUnCodiceSbagliatoERimetteLaChiave()
-        Prepara(New String() {Coda1})
+        Dim m As frmMain = Finestra(Coda1)
         Dim ultimo As String = Today.AddDays(10).ToString("yyyy-MM-dd")
         SaveSetting(App, "Config", "Type", "Demo")
         SaveSetting(App, "Config", "RegKey", ultimo)
@@ -59,6 +59,17 @@ Public Class AvvioTests
         Assert.Equal(ultimo, GetSetting(App, "Config", "RegKey"))
         Assert.Equal("Demo", GetSetting(App, "Config", "Type"))
         Assert.True(f.Visible)
+        f.Close()
+
+        ' Opened from the main window: after a refused code and Close, the list refreshes again
+        Collega(m.lklRegistra)
+        Assert.True(Attendi(Function() Not m.Visible))
+        f = Application.OpenForms.OfType(Of frmRegistratore)().Single()
+        f.txtCodice.Text = "0123-4567-89AB"
+        f.cmdRegistra.PerformClick()
+        f.cmdChiudi.PerformClick()
+        Dim id As Integer = Lp(Coda1, "Uno")
+        Assert.True(Attendi(Function() m.Visible And Riga(m, id) IsNot Nothing))
     End Sub
 
     <Fact> Public Sub LaFinestraSiApreConStampanteColonneLinguaEPosizione()
